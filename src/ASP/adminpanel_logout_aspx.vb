@@ -48,9 +48,8 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control2() As HtmlHead
             Dim head As HtmlHead = New HtmlHead("head")
-            Dim title As HtmlTitle = Me.__BuildControl__control3()
             Dim parser As IParserAccessor = CType(head, IParserAccessor)
-            parser.AddParsedSubObject(title)
+            parser.AddParsedSubObject(Me.__BuildControl__control3())
             Return head
         End Function
 
@@ -69,16 +68,12 @@ Namespace ASP
         Private Sub __BuildControlTree(ByVal __ctrl As adminpanel_logout_aspx)
             ' Culture is set before any control is created, so culture-dependent content uses it.
             Me.InitializeCulture()
-            Dim head As HtmlHead
-            Dim form As HtmlForm
             Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
             ' Children are added in document order, and the page renders them in that order.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
-            head = Me.__BuildControl__control2()
-            parser.AddParsedSubObject(head)
+            parser.AddParsedSubObject(Me.__BuildControl__control2())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & "    "))
-            form = Me.__BuildControlform1()
-            parser.AddParsedSubObject(form)
+            parser.AddParsedSubObject(Me.__BuildControlform1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>"))
         End Sub
 
